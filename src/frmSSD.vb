@@ -343,7 +343,7 @@ ErrorHandler:
         ' The DWORD maps straight to CheckState: 0 is Unchecked, 1 is Checked, and 2 is
         ' Indeterminate.
         chkBootTracing.CheckState = CInt(Settings.OpenSubKey("SYSTEM\CurrentControlSet\Control\Session Manager\Memory Management\PrefetchParameters", True).GetValue("EnableBootTrace", "0"))
-        chkclearPageFilesAtShutdown.CheckState = CInt(Settings.OpenSubKey("SYSTEM\CurrentControlSet\Control\Session Manager\Memory Management", True).GetValue("clearPageFileAtShutdown", "0"))
+        chkclearPageFilesAtShutdown.CheckState = CInt(Settings.OpenSubKey("SYSTEM\CurrentControlSet\Control\Session Manager\Memory Management", True).GetValue("ClearPageFileAtShutdown", "0"))
 
         ' The checkbox is inverted: 0 is checked and 1 is unchecked. The default "2" for an absent
         ' value matches neither, so the box keeps its current state.
