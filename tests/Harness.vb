@@ -32,9 +32,9 @@ Friend Module Harness
     ''' <summary>
     ''' Puts back the seeded store (through the registry, which this process caches, and on disk,
     ''' where stubs/sc.exe looks for the services) and empties the program's settings and the
-    ''' stand-ins' record; then runs prepare, shows
-    ''' My.Forms.frmSSD with its refresh timer stopped, and runs steps on it. All of it happens on a
-    ''' new thread, whose default instances are new, and the forms it opened are closed after it.
+    ''' stand-ins' record; then runs prepare, shows My.Forms.frmSSD with its refresh timer stopped,
+    ''' and runs steps on it. Those run on a new thread, whose default instances are new, and the
+    ''' forms they opened are closed after them.
     ''' </summary>
     Friend Sub WithMain(steps As Action(Of frmSSD), Optional prepare As Action = Nothing)
         If Seeded.Count = 0 Then Collect("SYSTEM")
@@ -125,5 +125,13 @@ Friend Module Harness
         Next
         Return record
     End Function
+
+    ''' <summary>Asserts that the stand-ins record every one of lines, within ten seconds.</summary>
+    Friend Sub AssertRecorded(ParamArray lines As String())
+        Dim record = Recorded(lines)
+        For Each line In lines
+            Assert.Contains(line, record)
+        Next
+    End Sub
 
 End Module

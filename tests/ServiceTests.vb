@@ -8,17 +8,13 @@ Public Class ServiceTests
             Sub(main)
                 main.chkXPIndexService.CheckState = CheckState.Unchecked
                 Assert.Equal("Service: CiSvc set to disabled", main.ToolStripStatusLabel1.Text)
-                Dim record = Recorded("sc.exe config CiSvc start= disabled", "sc.exe stop CiSvc")
-                Assert.Contains("sc.exe config CiSvc start= disabled", record)
-                Assert.Contains("sc.exe stop CiSvc", record)
+                AssertRecorded("sc.exe config CiSvc start= disabled", "sc.exe stop CiSvc")
                 main.chkIndexService.CheckState = CheckState.Unchecked
                 main.chkIndexService.CheckState = CheckState.Checked
                 Assert.Equal("Service: WSearch set to auto", main.ToolStripStatusLabel1.Text)
-                record = Recorded("sc.exe config WSearch start= auto", "sc.exe start WSearch")
-                Assert.Contains("sc.exe config WSearch start= auto", record)
-                Assert.Contains("sc.exe start WSearch", record)
+                AssertRecorded("sc.exe config WSearch start= auto", "sc.exe start WSearch")
                 main.chkXPSystemRestore.CheckState = CheckState.Unchecked
-                Assert.Contains("sc.exe config srservice start= disabled", Recorded("sc.exe config srservice start= disabled"))
+                AssertRecorded("sc.exe config srservice start= disabled")
             End Sub)
     End Sub
 
@@ -59,12 +55,9 @@ Public Class ServiceTests
 
                 advanced.chkServicesThemes.CheckState = CheckState.Unchecked
                 Assert.Equal("Themes Changed Startup to: disabled", advanced.ToolStripStatusLabel1.Text)
-                Dim record = Recorded("sc.exe config Themes start= disabled", "sc.exe stop Themes")
-                Assert.Contains("sc.exe config Themes start= disabled", record)
-                Assert.Contains("sc.exe stop Themes", record)
+                AssertRecorded("sc.exe config Themes start= disabled", "sc.exe stop Themes")
                 advanced.chkServiceTabletPC.CheckState = CheckState.Checked
-                record = Recorded("sc.exe config TabletInputService start= auto", "sc.exe start TabletInputService")
-                Assert.Contains("sc.exe start TabletInputService", record)
+                AssertRecorded("sc.exe config TabletInputService start= auto", "sc.exe start TabletInputService")
             End Sub,
             Sub()
                 Store(Services & "AeLookupSvc", "Start", 1)

@@ -68,10 +68,8 @@ Public Class TweakTests
                 Assert.Equal(1, Dword(FileSystem, "NtfsDisableLastAccessUpdate"))
                 Assert.Equal(0, Dword(MemoryManagement, "ClearPageFileAtShutdown"))
                 Assert.Equal(0, Dword(PrefetchParameters, "EnableBootTrace"))
-                Dim record = Recorded("sc.exe config CiSvc start= disabled", "sc.exe config srservice start= disabled")
-                Assert.Contains("sc.exe config CiSvc start= disabled", record)
-                Assert.Contains("sc.exe config srservice start= disabled", record)
-                Assert.DoesNotContain("sc.exe config WSearch start= disabled", record)
+                AssertRecorded("sc.exe config CiSvc start= disabled", "sc.exe config srservice start= disabled")
+                Assert.DoesNotContain("sc.exe config WSearch start= disabled", Recorded())
             End Sub)
     End Sub
 
@@ -91,10 +89,7 @@ Public Class TweakTests
                 Assert.Equal(0, Dword(FileSystem, "NtfsDisable8dot3NameCreation"))
                 Assert.Equal(0, Dword(FileSystem, "NtfsDisableLastAccessUpdate"))
                 Assert.Equal(0, Dword(MemoryManagement, "ClearPageFileAtShutdown"))
-                Dim record = Recorded("sc.exe config WSearch start= auto", "sc.exe config CiSvc start= auto", "sc.exe config srservice start= auto")
-                Assert.Contains("sc.exe config WSearch start= auto", record)
-                Assert.Contains("sc.exe config CiSvc start= auto", record)
-                Assert.Contains("sc.exe config srservice start= auto", record)
+                AssertRecorded("sc.exe config WSearch start= auto", "sc.exe config CiSvc start= auto", "sc.exe config srservice start= auto")
             End Sub,
             Sub()
                 ' The SSD values that Auto Tweak leaves.

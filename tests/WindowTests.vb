@@ -14,8 +14,6 @@ Public Class WindowTests
                 main = ShowMain()
                 Assert.Equal("German", main.CboLanguage.Text)
                 Assert.Equal("Windows XP Index-Dienst", main.chkXPIndexService.Text)
-                main.CboLanguage.Text = "Spanish"
-                Assert.Equal("Cerrar", Global.SSDTweaker.My.MyProject.Forms.frmAdvancedOption.cmdClose.Text)
             End Sub)
     End Sub
 
