@@ -166,9 +166,10 @@ Err_Handler:
             For Each ch As Char In ServiceName & StartupType
                 If Not Char.IsLetterOrDigit(ch) AndAlso ch <> "_"c Then Exit Sub
             Next
-            ' sc.exe needs the space after "start=". Shell returns without waiting, so the status
-            ' text below is set before sc.exe finishes and does not reflect its result.
-            Shell("sc.exe config " & ServiceName & " start= " & StartupType, AppWinStyle.Hide)
+            ' sc.exe needs the space after "start=". Shell waits for the config call, so the service
+            ' is no longer disabled when it is started; it does not wait for the start or stop call,
+            ' so the status text below does not reflect its result.
+            Shell("sc.exe config " & ServiceName & " start= " & StartupType, AppWinStyle.Hide, True)
             ' Option Compare Text makes this test case-insensitive.
             If StartupType = "disabled" Then
                 Shell("sc.exe stop " & ServiceName, AppWinStyle.Hide)

@@ -62,7 +62,7 @@ Partial Class frmSSD
         ' This runs only after both combos are filled, because it selects items by index.
         GetSettingsFromReg()
 
-        Dim TotalRam As Int16
+        Dim TotalRam As Integer
 
         ' Total bytes become whole megabytes. For example, 4294967296 / 1024 / 1024 = 4096 MB.
         TotalRam = Math.Round(My.Computer.Info.TotalPhysicalMemory / 1024 / 1024, 0)
@@ -109,9 +109,9 @@ ErrorHandler:
         ' "start=" is required by sc.exe syntax.
         Dim QuotedName As String = """" & Replace(ServiceName, """", "") & """"
         Dim QuotedType As String = """" & Replace(StartupType, """", "") & """"
-        ' Shell returns without waiting, so the later sc.exe call is started without waiting for
-        ' this one to finish.
-        Shell("sc.exe config " & QuotedName & " start= " & QuotedType, vbHide)
+        ' Shell waits for this call to finish, so the service is no longer disabled when the later
+        ' sc.exe call starts it.
+        Shell("sc.exe config " & QuotedName & " start= " & QuotedType, vbHide, True)
         ' Option Compare Text makes this match case-insensitive. Any other type, such as "auto",
         ' also starts the service.
         If StartupType = "disabled" Then
@@ -171,7 +171,7 @@ ErrorHandler:
         ' Each CheckState assignment fires that box's handler, which writes the registry value or
         ' reconfigures the service. Disabled boxes are skipped so that missing services are never
         ' reconfigured.
-        If chkIndexService.Enabled = True Then chkIndexService.CheckState = CheckState.Checked
+        If chkIndexService.Enabled = True Then chkIndexService.CheckState = CheckState.Unchecked
         If chkXPIndexService.Enabled = True Then chkXPIndexService.CheckState = CheckState.Unchecked
         If chkXPSystemRestore.Enabled = True Then chkXPSystemRestore.CheckState = CheckState.Unchecked
         If chkclearPageFilesAtShutdown.Enabled = True Then chkclearPageFilesAtShutdown.CheckState = CheckState.Unchecked

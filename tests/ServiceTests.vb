@@ -12,9 +12,11 @@ Public Class ServiceTests
                 main.chkIndexService.CheckState = CheckState.Unchecked
                 main.chkIndexService.CheckState = CheckState.Checked
                 Assert.Equal("Service: WSearch set to auto", main.ToolStripStatusLabel1.Text)
+                ' The service is configured before it is started.
+                Assert.Contains("sc.exe config WSearch start= auto", IO.File.ReadAllLines(RecordFile))
                 AssertRecorded("sc.exe config WSearch start= auto", "sc.exe start WSearch")
                 main.chkXPSystemRestore.CheckState = CheckState.Unchecked
-                AssertRecorded("sc.exe config srservice start= disabled")
+                AssertRecorded("sc.exe config srservice start= disabled", "sc.exe stop srservice")
             End Sub)
     End Sub
 
@@ -57,6 +59,7 @@ Public Class ServiceTests
                 Assert.Equal("Themes Changed Startup to: disabled", advanced.ToolStripStatusLabel1.Text)
                 AssertRecorded("sc.exe config Themes start= disabled", "sc.exe stop Themes")
                 advanced.chkServiceTabletPC.CheckState = CheckState.Checked
+                Assert.Contains("sc.exe config TabletInputService start= auto", IO.File.ReadAllLines(RecordFile))
                 AssertRecorded("sc.exe config TabletInputService start= auto", "sc.exe start TabletInputService")
             End Sub,
             Sub()

@@ -68,8 +68,8 @@ Public Class TweakTests
                 Assert.Equal(1, Dword(FileSystem, "NtfsDisableLastAccessUpdate"))
                 Assert.Equal(0, Dword(MemoryManagement, "ClearPageFileAtShutdown"))
                 Assert.Equal(0, Dword(PrefetchParameters, "EnableBootTrace"))
-                AssertRecorded("sc.exe config CiSvc start= disabled", "sc.exe config srservice start= disabled")
-                Assert.DoesNotContain("sc.exe config WSearch start= disabled", Recorded())
+                AssertRecorded("sc.exe config WSearch start= disabled", "sc.exe config CiSvc start= disabled", "sc.exe config srservice start= disabled",
+                               "sc.exe stop WSearch", "sc.exe stop CiSvc", "sc.exe stop srservice")
             End Sub)
     End Sub
 
@@ -89,7 +89,8 @@ Public Class TweakTests
                 Assert.Equal(0, Dword(FileSystem, "NtfsDisable8dot3NameCreation"))
                 Assert.Equal(0, Dword(FileSystem, "NtfsDisableLastAccessUpdate"))
                 Assert.Equal(0, Dword(MemoryManagement, "ClearPageFileAtShutdown"))
-                AssertRecorded("sc.exe config WSearch start= auto", "sc.exe config CiSvc start= auto", "sc.exe config srservice start= auto")
+                AssertRecorded("sc.exe config WSearch start= auto", "sc.exe config CiSvc start= auto", "sc.exe config srservice start= auto",
+                               "sc.exe start WSearch", "sc.exe start CiSvc", "sc.exe start srservice")
             End Sub,
             Sub()
                 ' The SSD values that Auto Tweak leaves.
