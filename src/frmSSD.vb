@@ -235,10 +235,10 @@ ErrorHandler:
     Private Sub cmdExit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdExit.Click
         ' GetSetting returns a String, which is compared numerically with 0. "Donated" is saved
         ' only when the user answers Yes, so the prompt appears on every exit until then.
-        If (GetSetting("SSDMan", "Settings", "Donated", CStr(0))) = 0 Then
+        If (GetSetting("SSDMan", "Settings", "Donated", "0")) = 0 Then
             If MessageBox.Show("I hope you have found this App handy." & vbCrLf & vbCrLf & "Would you like to make a donation?", "SSD Tweaker", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = System.Windows.Forms.DialogResult.Yes Then
                 ShowDonate()
-                SaveSetting("SSDMan", "Settings", "Donated", CStr(1))
+                SaveSetting("SSDMan", "Settings", "Donated", "1")
             End If
         End If
 
@@ -287,11 +287,11 @@ ErrorHandler:
 
         ' Only the first character of OSVersion is read. "6.1..." selects dfrgui.exe, and "5.1..."
         ' falls to Defrag.exe.
-        Select Case Math.Round(CInt(Microsoft.VisualBasic.Left(My.Computer.Info.OSVersion, 1)), 1)
+        Select Case CInt(Microsoft.VisualBasic.Left(My.Computer.Info.OSVersion, 1))
             Case 6
-                Process.Start(System.Environment.SystemDirectory.ToString & "\dfrgui.exe")
+                Process.Start(System.Environment.SystemDirectory & "\dfrgui.exe")
             Case Else
-                Shell(System.Environment.SystemDirectory.ToString & "\Defrag.exe", AppWinStyle.NormalFocus)
+                Shell(System.Environment.SystemDirectory & "\Defrag.exe", AppWinStyle.NormalFocus)
         End Select
 
         Exit Sub
