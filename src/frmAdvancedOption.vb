@@ -33,27 +33,27 @@ Public Class frmAdvancedOption
 
         On Error GoTo Err_Handler
         Dim reg As RegistryKey = My.Computer.Registry.LocalMachine
-        Dim TempGet As String
-        Dim TempGetThis As String
+        Dim StartValue As String
+        Dim ServiceName As String
 
         ' Filling the checkboxes raises CheckStateChanged; with AllowSave False those handlers
         ' reach ServiceManager but change nothing.
         AllowSave = False
     
         With chkServiceApplicationExperience
-            TempGetThis = "AeLookupSvc"
+            ServiceName = "AeLookupSvc"
             ' Opened with write access, so a missing service key or denied access raises an error
             ' and jumps to Err_Handler, leaving the services after this one unread.
-            TempGet = reg.OpenSubKey("System\CurrentControlSet\Services\" & TempGetThis, True).GetValue("Start", "0").ToString
+            StartValue = reg.OpenSubKey("System\CurrentControlSet\Services\" & ServiceName, True).GetValue("Start", "0").ToString
             ' Start values 1 and 2 (system, automatic) show ticked; 3 (manual) and 4 (disabled)
             ' show unticked.
-            If TempGet = "1" Then
+            If StartValue = "1" Then
                 .CheckState = CheckState.Checked
-            ElseIf TempGet = "2" Then
+            ElseIf StartValue = "2" Then
                 .CheckState = CheckState.Checked
-            ElseIf TempGet = "3" Then
+            ElseIf StartValue = "3" Then
                 .CheckState = CheckState.Unchecked
-            ElseIf TempGet = "4" Then
+            ElseIf StartValue = "4" Then
                 .Checked = False
             Else
                 ' Any other value, including 0 and the "0" default used when Start is absent,
@@ -63,15 +63,15 @@ Public Class frmAdvancedOption
         End With
 
         With chkServiceUxSms
-            TempGetThis = "UxSms"
-            TempGet = reg.OpenSubKey("System\CurrentControlSet\Services\" & TempGetThis, True).GetValue("Start", "0").ToString
-            If TempGet = "1" Then
+            ServiceName = "UxSms"
+            StartValue = reg.OpenSubKey("System\CurrentControlSet\Services\" & ServiceName, True).GetValue("Start", "0").ToString
+            If StartValue = "1" Then
                 .CheckState = CheckState.Checked
-            ElseIf TempGet = "2" Then
+            ElseIf StartValue = "2" Then
                 .CheckState = CheckState.Checked
-            ElseIf TempGet = "3" Then
+            ElseIf StartValue = "3" Then
                 .CheckState = CheckState.Unchecked
-            ElseIf TempGet = "4" Then
+            ElseIf StartValue = "4" Then
                 .Checked = False
             Else
                 .Enabled = False
@@ -80,15 +80,15 @@ Public Class frmAdvancedOption
 
 
         With chkServiceTabletPC
-            TempGetThis = "TabletInputService"
-            TempGet = reg.OpenSubKey("System\CurrentControlSet\Services\" & TempGetThis, True).GetValue("Start", "0").ToString
-            If TempGet = "1" Then
+            ServiceName = "TabletInputService"
+            StartValue = reg.OpenSubKey("System\CurrentControlSet\Services\" & ServiceName, True).GetValue("Start", "0").ToString
+            If StartValue = "1" Then
                 .CheckState = CheckState.Checked
-            ElseIf TempGet = "2" Then
+            ElseIf StartValue = "2" Then
                 .CheckState = CheckState.Checked
-            ElseIf TempGet = "3" Then
+            ElseIf StartValue = "3" Then
                 .CheckState = CheckState.Unchecked
-            ElseIf TempGet = "4" Then
+            ElseIf StartValue = "4" Then
                 .Checked = False
             Else
                 .Enabled = False
@@ -96,15 +96,15 @@ Public Class frmAdvancedOption
         End With
 
         With chkServicesThemes
-            TempGetThis = "Themes"
-            TempGet = reg.OpenSubKey("System\CurrentControlSet\Services\" & TempGetThis, True).GetValue("Start", "0").ToString
-            If TempGet = "1" Then
+            ServiceName = "Themes"
+            StartValue = reg.OpenSubKey("System\CurrentControlSet\Services\" & ServiceName, True).GetValue("Start", "0").ToString
+            If StartValue = "1" Then
                 .CheckState = CheckState.Checked
-            ElseIf TempGet = "2" Then
+            ElseIf StartValue = "2" Then
                 .CheckState = CheckState.Checked
-            ElseIf TempGet = "3" Then
+            ElseIf StartValue = "3" Then
                 .CheckState = CheckState.Unchecked
-            ElseIf TempGet = "4" Then
+            ElseIf StartValue = "4" Then
                 .Checked = False
             Else
                 .Enabled = False
@@ -112,15 +112,15 @@ Public Class frmAdvancedOption
         End With
 
         With chkServiceWebClient
-            TempGetThis = "WebClient"
-            TempGet = reg.OpenSubKey("System\CurrentControlSet\Services\" & TempGetThis, True).GetValue("Start", "0").ToString
-            If TempGet = "1" Then
+            ServiceName = "WebClient"
+            StartValue = reg.OpenSubKey("System\CurrentControlSet\Services\" & ServiceName, True).GetValue("Start", "0").ToString
+            If StartValue = "1" Then
                 .CheckState = CheckState.Checked
-            ElseIf TempGet = "2" Then
+            ElseIf StartValue = "2" Then
                 .CheckState = CheckState.Checked
-            ElseIf TempGet = "3" Then
+            ElseIf StartValue = "3" Then
                 .CheckState = CheckState.Unchecked
-            ElseIf TempGet = "4" Then
+            ElseIf StartValue = "4" Then
                 .Checked = False
             Else
                 .Enabled = False
